@@ -415,6 +415,9 @@ Public Module modCStage
 
         LookupList = GetLookup(strSite, strHistology, iTable)
         If LookupList.Table.Rows.Count > 0 Then
+            ' Mono's grid binds its data again, dropping the column widths set below, when its
+            ' window is created; reading Handle creates the window before the data is bound.
+            Dim hGrid As IntPtr = CSLookup.tblCSLookup.Handle
             CSLookup.tblCSLookup.DataSource = LookupList.Table
             cellStyle = CSLookup.tblCSLookup.Item(0, 0)
             With CSLookup.tblCSLookup
@@ -683,6 +686,7 @@ Public Module modCStage
         ret = CStage_VB_get_schema_number(strSite, strHistology, strDiscriminator)
         g_InvalidSchema = False
         If ret < 0 Then
+            g_InvalidSchema = True
             MsgBox("Invaild Site and Histology combination.", MsgBoxStyle.Exclamation, "Error with Site or Histology")
             GetSchemaNumber = -(ret = 0)
             Exit Function
