@@ -172,7 +172,7 @@ Public Module modCStage
     ''' CSTAGEFAIL covers bits 1 to 15 and 20 to 26. NONFAILMSG (bit 0) and the schema selection
     ''' bits 16 to 19 lie outside it, so a code holding only those produces no summary text.
     ''' </summary>
-    Public Const CSTAGEFAIL = SEER2000FAIL Or SEER77FAIL Or AJCCFAIL Or AJCC7FAIL
+    Public Const CSTAGEFAIL = SEER2000FAIL Or SEER77FAIL Or AJCCFAIL Or AJCC7FAIL Or EVALSFAIL Or EVALS7FAIL
 
     'Structure of a normalized table used by the field code module
     '   sizes are defined in c dll
