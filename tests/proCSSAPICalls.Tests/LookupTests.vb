@@ -9,7 +9,7 @@ Public Class LookupTests
                                               title = lookup.txtSchema.Text
                                               notes = lookup.txtNotes.Text
                                               notesHeight = lookup.txtNotes.Height
-                                              width = lookup.tblCSLookup.Columns("Description").Width
+                                              width = lookup.tblCSLookup.Columns("Code").Width
                                               For Each row As DataGridViewRow In lookup.tblCSLookup.Rows
                                                   codes.Add(row.Cells(0).Value & "|" & row.Cells("Description").Value & "|" & row.Cells(2).Value)
                                               Next
@@ -22,8 +22,8 @@ Public Class LookupTests
         Assert.StartsWith("Code the farthest extension", notes)
         ' Two notes, each followed by two blank lines: at least four lines of 14.6 pixels.
         Assert.True(notesHeight >= 58, "notes height " & notesHeight)
-        ' Six columns: the description takes the grid's width less 335 pixels.
-        Assert.Equal(750 - 335, width)
+        ' Every column but the description is 60 pixels wide.
+        Assert.Equal(60, width)
         Assert.Equal(8, codes.Count)
         Assert.Equal("400|Invasion of the chest wall or of the skin|T4", codes(4))
     End Sub
