@@ -81,8 +81,7 @@ Public Class LookupTests
                    main.txtExtension.Text = ""
                    Using d As New Dialogs(Sub(f)
                                               Dim lookup As CSLookup = f
-                                              lookup.tblCSLookup.CurrentCell = lookup.tblCSLookup.Item(0, 4)
-                                              UI.Raise(lookup.tblCSLookup, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                              UI.Pick(lookup, 4)
                                           End Sub)
                        UI.Raise(main.txtExtension, "OnDoubleClick", EventArgs.Empty)
                    End Using
@@ -100,8 +99,7 @@ Public Class LookupTests
                    Dim main As CSMain = UI.Main("C509", "8500")
                    Using d As New Dialogs(Sub(f)
                                               Dim lookup As CSLookup = f
-                                              lookup.tblCSLookup.CurrentCell = lookup.tblCSLookup.Item(0, 1)
-                                              UI.Raise(lookup.tblCSLookup, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                              UI.Pick(lookup, 1)
                                           End Sub,
                                           Sub(f) prompts.Add(UI.Answer(f, "25")),
                                           Sub(f) prompts.Add(UI.Answer(f, "995")),
@@ -126,8 +124,7 @@ Public Class LookupTests
                    main.txtTumorSize.Text = "010"
                    Using d As New Dialogs(Sub(f)
                                               Dim lookup As CSLookup = f
-                                              lookup.tblCSLookup.CurrentCell = lookup.tblCSLookup.Item(0, 1)
-                                              UI.Raise(lookup.tblCSLookup, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                              UI.Pick(lookup, 1)
                                               open = lookup.Visible
                                               lookup.Close()
                                           End Sub,

@@ -54,6 +54,14 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Picks a row of the open lookup the way a user does: makes it current and presses Enter.
+    ''' </summary>
+    Public Sub Pick(ByVal lookup As CSLookup, ByVal row As Integer)
+        lookup.tblCSLookup.CurrentCell = lookup.tblCSLookup.Item(0, row)
+        Raise(lookup.tblCSLookup, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>
     ''' Answers the InputBox that is open: types the answer and presses OK. Gives the text it had.
     ''' </summary>
     Public Function Answer(ByVal box As Form, ByVal value As String) As String
