@@ -220,6 +220,12 @@ static int count(const char *const *texts)
     return n;
 }
 
+/* Text number `number` (1-based) of a NULL-ended list, or NULL when there is none. */
+static const char *nth(const char *const *texts, int number)
+{
+    return number >= 1 && number <= count(texts) ? texts[number - 1] : NULL;
+}
+
 /* Column `column` (0-based) of a '|'-separated row, into out. */
 static int column_of(const char *row, int column, char *out, int length)
 {
@@ -319,17 +325,15 @@ int CStage_VB_get_descrip_col_header(int schema_number, int table_number, char *
 int CStage_VB_get_code_string(int schema_number, int table_number, int row_number, int code_cell_number, char *code, int length)
 {
     const table_t *t = table_of(schema_number, table_number);
-    if (!t || row_number < 1 || row_number > count(t->rows) || code_cell_number < 1)
-        return 1;
-    return column_of(t->rows[row_number - 1], cell_column(t, code_cell_number), code, length);
+    const char *row = t ? nth(t->rows, row_number) : NULL;
+    return row && code_cell_number >= 1 ? column_of(row, cell_column(t, code_cell_number), code, length) : 1;
 }
 
 int CStage_VB_get_description_string(int schema_number, int table_number, int row_number, char *descrip, int length)
 {
     const table_t *t = table_of(schema_number, table_number);
-    if (!t || row_number < 1 || row_number > count(t->rows))
-        return 1;
-    return column_of(t->rows[row_number - 1], atoi(t->pattern), descrip, length);
+    const char *row = t ? nth(t->rows, row_number) : NULL;
+    return row ? column_of(row, atoi(t->pattern), descrip, length) : 1;
 }
 
 int CStage_VB_get_number_of_notes(int schema_number, int table_number)
@@ -341,9 +345,8 @@ int CStage_VB_get_number_of_notes(int schema_number, int table_number)
 int CStage_VB_get_table_note(int schema_number, int table_number, int note_number, char *note, int length)
 {
     const table_t *t = table_of(schema_number, table_number);
-    if (!t || note_number < 1 || note_number > count(t->notes))
-        return 1;
-    return put(note, length, t->notes[note_number - 1]);
+    const char *text = t ? nth(t->notes, note_number) : NULL;
+    return text ? put(note, length, text) : 1;
 }
 
 int CStage_VB_get_number_of_footnotes(int schema_number, int table_number)
@@ -355,9 +358,8 @@ int CStage_VB_get_number_of_footnotes(int schema_number, int table_number)
 int CStage_VB_get_table_footnote(int schema_number, int table_number, int footnote_number, char *footnote, int length)
 {
     const table_t *t = table_of(schema_number, table_number);
-    if (!t || footnote_number < 1 || footnote_number > count(t->footnotes))
-        return 1;
-    return put(footnote, length, t->footnotes[footnote_number - 1]);
+    const char *text = t ? nth(t->footnotes, footnote_number) : NULL;
+    return text ? put(footnote, length, text) : 1;
 }
 
 int CStage_VB_get_table_title(int schema_number, int table_number, char *tabletitle, int length)
