@@ -4,19 +4,17 @@ Public Class LookupTests
         Dim title As String = Nothing, notes As String = Nothing, notesHeight As Integer, width As Integer, codes As New List(Of String)
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              title = lookup.txtSchema.Text
-                                              notes = lookup.txtNotes.Text
-                                              notesHeight = lookup.txtNotes.Height
-                                              width = lookup.tblCSLookup.Columns("Code").Width
-                                              For Each row As DataGridViewRow In lookup.tblCSLookup.Rows
-                                                  codes.Add(row.Cells(0).Value & "|" & row.Cells("Description").Value & "|" & row.Cells(2).Value)
-                                              Next
-                                              lookup.Close()
-                                          End Sub)
-                       UI.Raise(main.txtExtension, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtExtension, Sub(f)
+                                                        Dim lookup As CSLookup = f
+                                                        title = lookup.txtSchema.Text
+                                                        notes = lookup.txtNotes.Text
+                                                        notesHeight = lookup.txtNotes.Height
+                                                        width = lookup.tblCSLookup.Columns("Code").Width
+                                                        For Each row As DataGridViewRow In lookup.tblCSLookup.Rows
+                                                            codes.Add(row.Cells(0).Value & "|" & row.Cells("Description").Value & "|" & row.Cells(2).Value)
+                                                        Next
+                                                        lookup.Close()
+                                                    End Sub)
                End Sub)
         Assert.Equal("Breast - CS Extension", title)
         Assert.StartsWith("Code the farthest extension", notes)
@@ -33,18 +31,16 @@ Public Class LookupTests
         Dim subtitle As Boolean, footnotes As String = Nothing, oneLine As Integer, wrapped As Integer
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              subtitle = lookup.txtMessage.Visible AndAlso lookup.txtMessage.Text = "Revised 12/2026"
-                                              footnotes = lookup.txtFootNotes.Text
-                                              oneLine = lookup.txtMessage.Height
-                                              ' The first note wraps to two lines at 750 pixels.
-                                              lookup.lblText.Text = TrimNulls(GetNotes("C509", "8500", SIZ).Table.Rows(0)(0))
-                                              wrapped = SendMessageINT(lookup.lblText.Handle, EM_GETLINECOUNT, 0, 0)
-                                              lookup.Close()
-                                          End Sub)
-                       UI.Raise(main.txtTumorSize, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtTumorSize, Sub(f)
+                                                        Dim lookup As CSLookup = f
+                                                        subtitle = lookup.txtMessage.Visible AndAlso lookup.txtMessage.Text = "Revised 12/2026"
+                                                        footnotes = lookup.txtFootNotes.Text
+                                                        oneLine = lookup.txtMessage.Height
+                                                        ' The first note wraps to two lines at 750 pixels.
+                                                        lookup.lblText.Text = TrimNulls(GetNotes("C509", "8500", SIZ).Table.Rows(0)(0))
+                                                        wrapped = SendMessageINT(lookup.lblText.Handle, EM_GETLINECOUNT, 0, 0)
+                                                        lookup.Close()
+                                                    End Sub)
                End Sub)
         Assert.True(subtitle)
         Assert.Equal(15, oneLine)
@@ -57,17 +53,15 @@ Public Class LookupTests
         Dim down As Integer, home As Integer = -1
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              lookup.txtNotes.Focus()
-                                              UI.Raise(lookup.txtNotes, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Next))
-                                              down = lookup.CSPanel.VerticalScroll.Value
-                                              UI.Raise(lookup.txtNotes, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Home))
-                                              home = lookup.CSPanel.VerticalScroll.Value
-                                              lookup.Close()
-                                          End Sub)
-                       UI.Raise(main.txtTumorSize, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtTumorSize, Sub(f)
+                                                        Dim lookup As CSLookup = f
+                                                        lookup.txtNotes.Focus()
+                                                        UI.Raise(lookup.txtNotes, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Next))
+                                                        down = lookup.CSPanel.VerticalScroll.Value
+                                                        UI.Raise(lookup.txtNotes, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Home))
+                                                        home = lookup.CSPanel.VerticalScroll.Value
+                                                        lookup.Close()
+                                                    End Sub)
                End Sub)
         Assert.Equal(50, down)
         Assert.Equal(0, home)
@@ -79,12 +73,10 @@ Public Class LookupTests
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
                    main.txtExtension.Text = ""
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              UI.Pick(lookup, 4)
-                                          End Sub)
-                       UI.Raise(main.txtExtension, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtExtension, Sub(f)
+                                                        Dim lookup As CSLookup = f
+                                                        UI.Pick(lookup, 4)
+                                                    End Sub)
                    field = main.txtExtension.Text
                    open = proCSSAPICalls.My.MyProject.Forms.CSLookup.Visible
                End Sub)
@@ -97,16 +89,13 @@ Public Class LookupTests
         Dim field As String = Nothing, prompts As New List(Of String)
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              UI.Pick(lookup, 1)
-                                          End Sub,
-                                          Sub(f) prompts.Add(UI.Answer(f, "25")),
-                                          Sub(f) prompts.Add(UI.Answer(f, "995")),
-                                          Sub(f) prompts.Add(UI.Answer(f, "025")))
-                       UI.Raise(main.txtTumorSize, "OnDoubleClick", EventArgs.Empty)
-                       prompts.AddRange(d.Seen)
-                   End Using
+                   prompts.AddRange(UI.OpenLookup(main.txtTumorSize, Sub(f)
+                                                                         Dim lookup As CSLookup = f
+                                                                         UI.Pick(lookup, 1)
+                                                                     End Sub,
+                                                                     Sub(f) prompts.Add(UI.Answer(f, "25")),
+                                                                     Sub(f) prompts.Add(UI.Answer(f, "995")),
+                                                                     Sub(f) prompts.Add(UI.Answer(f, "025"))))
                    field = main.txtTumorSize.Text
                End Sub)
         Assert.Equal("025", field)
@@ -122,15 +111,13 @@ Public Class LookupTests
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C509", "8500")
                    main.txtTumorSize.Text = "010"
-                   Using d As New Dialogs(Sub(f)
-                                              Dim lookup As CSLookup = f
-                                              UI.Pick(lookup, 1)
-                                              open = lookup.Visible
-                                              lookup.Close()
-                                          End Sub,
-                                          Sub(f) UI.Answer(f, ""))
-                       UI.Raise(main.txtTumorSize, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtTumorSize, Sub(f)
+                                                        Dim lookup As CSLookup = f
+                                                        UI.Pick(lookup, 1)
+                                                        open = lookup.Visible
+                                                        lookup.Close()
+                                                    End Sub,
+                                                    Sub(f) UI.Answer(f, ""))
                    field = main.txtTumorSize.Text
                End Sub)
         Assert.Equal("010", field)
@@ -145,10 +132,7 @@ Public Class LookupTests
         Dim seen As List(Of String) = Nothing
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main(site, histology)
-                   Using d As New Dialogs()
-                       UI.Raise(main.txtExtension, "OnDoubleClick", EventArgs.Empty)
-                       seen = d.Seen
-                   End Using
+                   seen = UI.OpenLookup(main.txtExtension)
                End Sub)
         Assert.Equal({message}, seen)
     End Sub
@@ -158,12 +142,10 @@ Public Class LookupTests
         Dim title As String = Nothing
         UI.Run(Sub()
                    Dim main As CSMain = UI.Main("C199", "8500")
-                   Using d As New Dialogs(Sub(f)
-                                              title = CType(f, CSLookup).txtSchema.Text
-                                              f.Close()
-                                          End Sub)
-                       UI.Raise(main.txtExtension, "OnDoubleClick", EventArgs.Empty)
-                   End Using
+                   UI.OpenLookup(main.txtExtension, Sub(f)
+                                                        title = CType(f, CSLookup).txtSchema.Text
+                                                        f.Close()
+                                                    End Sub)
                End Sub)
         Assert.Equal("Rectum - CS Extension", title)
     End Sub

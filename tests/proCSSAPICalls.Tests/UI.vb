@@ -54,6 +54,17 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Double-clicks a field of the main form to open its lookup, answering the dialogs that it
+    ''' opens with the steps (see Dialogs). Gives the dialogs seen.
+    ''' </summary>
+    Public Function OpenLookup(ByVal field As TextBox, ByVal ParamArray steps() As Action(Of Form)) As List(Of String)
+        Using d As New Dialogs(steps)
+            Raise(field, "OnDoubleClick", EventArgs.Empty)
+            Return d.Seen
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Picks a row of the open lookup the way a user does: makes it current and presses Enter.
     ''' </summary>
     Public Sub Pick(ByVal lookup As CSLookup, ByVal row As Integer)
