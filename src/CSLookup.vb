@@ -24,7 +24,7 @@ Public Class CSLookup
         ElseIf e.KeyCode = Keys.Home Or (e.Control And e.KeyCode = Keys.Home) Then
             Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, 0)
         ElseIf e.KeyCode = Keys.End Or (e.Control And e.KeyCode = Keys.End) Then
-            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.Height)
+            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.DisplayRectangle.Height)
         End If
     End Sub
 
@@ -36,7 +36,7 @@ Public Class CSLookup
         ElseIf e.KeyCode = Keys.Home Or (e.Control And e.KeyCode = Keys.Home) Then
             Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, 0)
         ElseIf e.KeyCode = Keys.End Or (e.Control And e.KeyCode = Keys.End) Then
-            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.Height)
+            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.DisplayRectangle.Height)
         End If
     End Sub
 
@@ -48,7 +48,7 @@ Public Class CSLookup
         ElseIf e.KeyCode = Keys.Home Or (e.Control And e.KeyCode = Keys.Home) Then
             Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, 0)
         ElseIf e.KeyCode = Keys.End Or (e.Control And e.KeyCode = Keys.End) Then
-            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.Height)
+            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.DisplayRectangle.Height)
         End If
     End Sub
 
@@ -60,7 +60,7 @@ Public Class CSLookup
         ElseIf e.KeyCode = Keys.Home Or (e.Control And e.KeyCode = Keys.Home) Then
             Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, 0)
         ElseIf e.KeyCode = Keys.End Or (e.Control And e.KeyCode = Keys.End) Then
-            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.Height)
+            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.DisplayRectangle.Height)
         End If
     End Sub
 
@@ -76,16 +76,16 @@ Public Class CSLookup
         ElseIf e.KeyCode = Keys.Home Or (e.Control And e.KeyCode = Keys.Home) Then
             Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, 0)
         ElseIf e.KeyCode = Keys.End Or (e.Control And e.KeyCode = Keys.End) Then
-            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.Height)
+            Me.CSPanel.AutoScrollPosition = New System.Drawing.Point(0, CSPanel.DisplayRectangle.Height)
         End If
     End Sub
 
     ''' <summary>
-    ''' Uses the current row rather than e.RowIndex, so a header double-click returns whichever row
-    ''' is current.
+    ''' Returns the current row, which the double-click has made the clicked one. A header
+    ''' double-click (row -1) returns nothing.
     ''' </summary>
     Private Sub tblCSLookup_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tblCSLookup.CellDoubleClick
-        ReturnSelection()
+        If e.RowIndex >= 0 Then ReturnSelection()
     End Sub
 
 
@@ -114,8 +114,8 @@ Public Class CSLookup
             Dim vRange As Object = Split(sSelection, "-")
 
             ' Bounds are compared as strings, not numbers, so the check is only numeric when the
-            ' typed value and both bounds have the same width, e.g. "050" to "120". Typing "75"
-            ' fails the three-character test.
+            ' typed value and both bounds have the same width, e.g. "050" to "120". Typing "75",
+            ' "0a5" or "050 " fails the three-digit test.
             Do
                 ' The third argument is the default response, so after the first try the prompt
                 ' box opens filled with the error text.
@@ -126,7 +126,7 @@ Public Class CSLookup
                 If sSelection.Length = 0 Then
                     Exit Sub
                 End If
-            Loop Until sSelection >= vRange(0) And sSelection <= vRange(1) And sSelection.Trim.Length = 3
+            Loop Until sSelection >= vRange(0) And sSelection <= vRange(1) And sSelection Like "###"
         End If
 
         Me.sFieldLabel.Text = sSelection

@@ -622,10 +622,10 @@ Public Module modCStage
             For iCodCnt = 1 To intColCount
                 If iCodCnt <> iDescIndex Then
                     strValue = Space(SSF11)
-                    If iCodCnt = 1 Then
+                    If iCodCnt < iDescIndex Then
                         intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt, strValue, SSF11)
                     Else
-                        ' From the second column on, the cell number is one less than the column
+                        ' After the description, the cell number is one less than the column
                         ' position. With the description in column 2, columns 1, 3 and 4 read code
                         ' cells 1, 2 and 3.
                         intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt - 1, strValue, SSF11)

@@ -147,6 +147,11 @@ static const char *const ssf_rows[] = {
     "888|Not applicable for this schema",
     "988|Not applicable: information not collected for this case",
     "999|Unknown", NULL };
+static const char *const receptor_rows[] = {
+    "010|POS|Positive; elevated",
+    "020|NEG|Negative; normal",
+    "030|BOR|Borderline; undetermined whether positive or negative",
+    "999|UNK|Unknown; not documented in the record", NULL };
 static const char *const discriminator_rows[] = {
     "010|Rectosigmoid junction, staged as colon",
     "020|Rectosigmoid junction, staged as rectum", NULL };
@@ -165,6 +170,7 @@ static const table_t lnexam = { "Regional Nodes Examined", "", "1-1-0", CODE_DES
 static const table_t mets = { "CS Mets at DX", "", "1-1-4", STAGING, mets_rows, no_text, mets_footnotes };
 static const table_t mets_eval = { "CS Mets Eval", "", "1-1-1", CODE_DESC "|Staging Basis", eval_rows, no_text, no_text };
 static const table_t ssf = { "CS Site-Specific Factor", "", "1-1-0", CODE_DESC, ssf_rows, no_text, no_text };
+static const table_t receptor = { "CS Site-Specific Factor 1: Estrogen Receptor Assay", "Breast", "2-1-0", "Code|Result|Description", receptor_rows, no_text, no_text };
 static const table_t discriminator = { "CS Site-Specific Factor 25: Schema Discriminator", "", "1-1-0", CODE_DESC, discriminator_rows, no_text, no_text };
 
 typedef struct { const char *name; const table_t *ext, *nodes, *ssf25; } schema_t;
@@ -209,6 +215,8 @@ static const table_t *table_of(int schema, int table)
     case METSEVAL: return &mets_eval;
     case SSF25: return s->ssf25;
     }
+    if (table == SSF1 && schema == 1)
+        return &receptor;
     return (table >= SSF1 && table < SSF25) ? &ssf : NULL;
 }
 

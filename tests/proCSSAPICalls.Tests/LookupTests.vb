@@ -27,6 +27,13 @@ Public Class LookupTests
     End Sub
 
     <Fact>
+    Public Sub CodeColumnsBeforeTheDescriptionReadTheirOwnCells()
+        Dim row As Object() = Nothing
+        UI.Run(Sub() row = GetLookup("C509", "8500", SSF1).Table.Rows(0).ItemArray)
+        Assert.Equal({"010", "POS", "Positive; elevated"}, row)
+    End Sub
+
+    <Fact>
     Public Sub LookupSizesSubtitleAndFootnotesByTheirWrappedLines()
         Dim subtitle As Boolean, footnotes As String = Nothing, oneLine As Integer, wrapped As Integer
         UI.Run(Sub()
