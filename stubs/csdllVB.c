@@ -173,11 +173,11 @@ static const table_t ssf = { "CS Site-Specific Factor", "", "1-1-0", CODE_DESC, 
 static const table_t receptor = { "CS Site-Specific Factor 1: Estrogen Receptor Assay", "Breast", "2-1-0", "Code|Result|Description", receptor_rows, no_text, no_text };
 static const table_t discriminator = { "CS Site-Specific Factor 25: Schema Discriminator", "", "1-1-0", CODE_DESC, discriminator_rows, no_text, no_text };
 
-typedef struct { const char *name; const table_t *ext, *nodes, *ssf25; } schema_t;
+typedef struct { const char *name; const table_t *ext, *nodes, *ssf1, *ssf25; } schema_t;
 static const schema_t schemas[NUM_SCHEMAS] = {
-    { "Breast", &breast_ext, &breast_nodes, &ssf },
-    { "Colon", &gi_ext, &gi_nodes, &discriminator },
-    { "Rectum", &gi_ext, &gi_nodes, &discriminator } };
+    { "Breast", &breast_ext, &breast_nodes, &receptor, &ssf },
+    { "Colon", &gi_ext, &gi_nodes, &ssf, &discriminator },
+    { "Rectum", &gi_ext, &gi_nodes, &ssf, &discriminator } };
 
 /* Display lists 1 to 13 of get_display_code; a storage code is the display's place in its list. */
 static const char *const t_list[] = { "TX", "T0", "Tis", "T1", "T2", "T3", "T4", NULL };
@@ -213,10 +213,9 @@ static const table_t *table_of(int schema, int table)
     case LNEXAM: return &lnexam;
     case METS: return &mets;
     case METSEVAL: return &mets_eval;
+    case SSF1: return s->ssf1;
     case SSF25: return s->ssf25;
     }
-    if (table == SSF1 && schema == 1)
-        return &receptor;
     return (table >= SSF1 && table < SSF25) ? &ssf : NULL;
 }
 
