@@ -56,7 +56,7 @@ Public Module modCStage
     ''' <summary>
     ''' These values match the list numbers GetCSDescription passes to CStage_VB_get_display_code.
     ''' They run 1 to 9 for the AJCC6 and summary stage fields and 10 to 13 for the AJCC7 ones,
-    ''' which GetCSDescription reaches as SSF1 to SSF4.
+    ''' which GetCSDescription passes for the AJCC7 items.
     ''' </summary>
     Public Enum eeDerivedTable
         AJCC_T = 1
@@ -326,8 +326,8 @@ Public Module modCStage
         Dim cellStyle As DataGridViewCell
         Dim iTableCnt As Integer
         Dim iColCnt As Integer
-        ' Starts at SSF21 (30 px), below the title box placed at Top 5.
-        Dim iHeight As Integer = SSF21
+        ' Starts at 30 px, below the title box placed at Top 5.
+        Dim iHeight As Integer = 30
         Dim strSite As String
         Dim strHistology As String
         Dim iWidth As Integer
@@ -370,9 +370,8 @@ Public Module modCStage
                 .Left = 45
                 .Height = 14.6 * intLineCount
                 .Text = strNotes.TrimEnd
-                ' Each shown section moves iHeight down by its own height plus an SSF6 (15 px)
-                ' gap.
-                iHeight = .Height + SSF6 + iHeight
+                ' Each shown section moves iHeight down by its own height plus a 15 px gap.
+                iHeight = .Height + 15 + iHeight
                 .Visible = True
                 .TabStop = False
             End With
@@ -407,7 +406,7 @@ Public Module modCStage
                 ' count toward it.
                 .Text = strText.TrimEnd & vbCrLf
                 .Visible = True
-                iHeight = .Height + SSF6 + iHeight
+                iHeight = .Height + 15 + iHeight
             End With
         Else
             CSLookup.txtNotes.Visible = False
@@ -431,7 +430,7 @@ Public Module modCStage
                 .TabStop = True
                 ' The grid's height is taken before its columns are sized, and the footnotes go
                 ' below it.
-                iHeight = .Height + SSF6 + iHeight
+                iHeight = .Height + 15 + iHeight
                 ' Every column but index 1 is 60 px wide. Column 1 takes the grid width less 60 px
                 ' per other column and a 30 px margin: 90 for two columns, up to 270 for five and
                 ' 335 for six. With one column or more than six, it keeps its preferred width from
@@ -491,7 +490,7 @@ Public Module modCStage
 
     ''' <summary>
     ''' Maps a NAACCR item number to a display list number and asks the library for the display text
-    ''' of a stored code. For example item 3410 maps to SSF2, list 11. An unlisted item number
+    ''' of a stored code. For example item 3410 maps to AJCC7_N, list 11. An unlisted item number
     ''' leaves the list number at 0. Any status other than AOK gives "".
     ''' </summary>
     Public Function GetCSDescription(ByVal iFieldNo As Integer, ByVal strCode As String) As String
@@ -500,31 +499,31 @@ Public Module modCStage
         Dim iReturn As Integer
         Select Case iFieldNo
             Case Derived_AJCC_T_FIELD
-                iField = 1
+                iField = eeDerivedTable.AJCC_T
             Case Derived_AJCC_N_FIELD
-                iField = 2
+                iField = eeDerivedTable.AJCC_N
             Case Derived_AJCC_M_FIELD
-                iField = 3
+                iField = eeDerivedTable.AJCC_M
             Case Derived_AJCC_STAGE_FIELD
-                iField = 4
+                iField = eeDerivedTable.AJCC_STAGE
             Case Derived_SS1977_FIELD
-                iField = 5
+                iField = eeDerivedTable.SS1977
             Case Derived_SS2000_FIELD
-                iField = 6
+                iField = eeDerivedTable.SS2000
             Case Derived_AJCC_T_DESCR_FIELD
-                iField = 7
+                iField = eeDerivedTable.AJCC_T_DESCR
             Case Derived_AJCC_N_DESCR_FIELD
-                iField = 8
+                iField = eeDerivedTable.AJCC_N_DESCR
             Case Derived_AJCC_M_DESCR_FIELD
-                iField = 9
+                iField = eeDerivedTable.AJCC_M_DESCR
             Case Derived_AJCC7_T_FIELD
-                iField = SSF1
+                iField = eeDerivedTable.AJCC7_T
             Case Derived_AJCC7_N_FIELD
-                iField = SSF2
+                iField = eeDerivedTable.AJCC7_N
             Case Derived_AJCC7_M_FIELD
-                iField = SSF3
+                iField = eeDerivedTable.AJCC7_M
             Case Derived_AJCC7_STAGE_FIELD
-                iField = SSF4
+                iField = eeDerivedTable.AJCC7_STAGE
         End Select
         iReturn = CStage_VB_get_display_code(iField, strCode, varDesc.Value, 150)
         If iReturn = AOK Then
@@ -535,14 +534,14 @@ Public Module modCStage
     End Function
 
     ''' <summary>
-    ''' The buffer and the length passed are both SSF6 (15) characters. The result is not passed
+    ''' The buffer and the length passed are both 15 characters. The result is not passed
     ''' through TrimNulls.
     ''' </summary>
     Public Function getVersion() As String
         Dim s As String
 
-        s = Space(SSF6)
-        CStage_VB_get_version(s, SSF6)
+        s = Space(15)
+        CStage_VB_get_version(s, 15)
         getVersion = s
     End Function
 
@@ -563,11 +562,11 @@ Public Module modCStage
         Dim strHeader As String
         Dim CSLookupSet As DataView
 
-        ' SSF11 (20) characters serve the pattern and code buffers, 5000 the descriptions and 40
+        ' 20 characters serve the pattern and code buffers, 5000 the descriptions and 40
         ' the headers. Each call passes the matching length.
-        strTmp = Space(SSF11)
+        strTmp = Space(20)
         strDesc = Space(5000)
-        strValue = Space(SSF11)
+        strValue = Space(20)
         strHeader = Space(40)
 
         iSchemaNum = GetSchemaNumber(strSite, strHistType)
@@ -577,7 +576,7 @@ Public Module modCStage
         intRowCount = CStage_VB_get_number_of_rows(iSchemaNum, iCurrCol) + 1
         varTitle = getSchemaName(strSite, strHistType)
 
-        intStatus = CStage_VB_get_table_pattern(iSchemaNum, iCurrCol, strTmp, SSF11)
+        intStatus = CStage_VB_get_table_pattern(iSchemaNum, iCurrCol, strTmp, 20)
         Dim arrPattern As Object = Split(TrimNulls(strTmp), "-")
         ' The pattern must be three dash-separated whole numbers. Their sum is the column count,
         ' and the first plus one is the 1-based description column, so "1-1-2" gives 4 columns
@@ -621,14 +620,14 @@ Public Module modCStage
             ' Fill the data into the rows.
             For iCodCnt = 1 To intColCount
                 If iCodCnt <> iDescIndex Then
-                    strValue = Space(SSF11)
+                    strValue = Space(20)
                     If iCodCnt < iDescIndex Then
-                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt, strValue, SSF11)
+                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt, strValue, 20)
                     Else
                         ' After the description, the cell number is one less than the column
                         ' position. With the description in column 2, columns 1, 3 and 4 read code
                         ' cells 1, 2 and 3.
-                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt - 1, strValue, SSF11)
+                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt - 1, strValue, 20)
                     End If
                     If intStatus = AOK Then
                         strValue = Trim(TrimNulls(strValue))
@@ -681,8 +680,8 @@ Public Module modCStage
         Dim intOtherSite As Integer
         Dim blsBitWise As Integer
         Dim strDiscriminator As String
-        strDiscriminator = Space(SSF11)
-        ' The discriminator goes in as SSF11 (20) spaces on the first lookup.
+        strDiscriminator = Space(20)
+        ' The discriminator goes in as 20 spaces on the first lookup.
         ret = CStage_VB_get_schema_number(strSite, strHistology, strDiscriminator)
         g_InvalidSchema = False
         If ret < 0 Then
@@ -695,13 +694,13 @@ Public Module modCStage
         ' so g_NumberSchemas must hold the count before any lookup runs.
         If ret > g_NumberSchemas Then 'This item has an other site pointer
             ' An other-site pointer packs a schema number above the low 16 bits and a table number
-            ' in them, split here by SITEFAIL (65536). For example 196615 gives schema 3 and table
+            ' in them, split here at 65536. For example 196615 gives schema 3 and table
             ' 7. The quotient is rounded when stored in an Integer, so this split holds only while
             ' the table part stays below 32768.
-            intOtherSite = ret / SITEFAIL
+            intOtherSite = ret / 65536
             ' Row 2, code cell 1 of the pointed-to table supplies the discriminator, which is
             ' passed back in to resolve the schema.
-            blsBitWise = CStage_VB_get_code_string(intOtherSite, ret Mod SITEFAIL, 2, 1, strDiscriminator, SSF11)
+            blsBitWise = CStage_VB_get_code_string(intOtherSite, ret Mod 65536, 2, 1, strDiscriminator, 20)
             ret = CStage_VB_get_schema_number(strSite, strHistology, strDiscriminator)
         End If
         GetSchemaNumber = ret
