@@ -323,7 +323,7 @@ Public Module modCStage
     ''' again.
     ''' </summary>
     Public Sub CSLookupTableValues(ByVal iTable As Integer)
-        Dim cellStyle As DataGridViewCell
+        Dim firstCell As DataGridViewCell
         Dim iTableCnt As Integer
         Dim iColCnt As Integer
         ' Starts at 30 px, below the title box placed at Top 5.
@@ -363,7 +363,7 @@ Public Module modCStage
                 .Width = 710
                 ' Reading Handle creates the window if it does not exist yet, so the count is
                 ' taken with the text and width just set.
-                intLineCount = SendMessageINT(.Handle.ToInt32, EM_GETLINECOUNT, 0, 0)
+                intLineCount = SendMessageINT(.Handle, EM_GETLINECOUNT, 0, 0)
             End With
             With CSLookup.txtMessage
                 .Top = iHeight
@@ -390,7 +390,7 @@ Public Module modCStage
             With CSLookup.lblText
                 .Text = strText
                 .Width = 750
-                intLineCount = SendMessageINT(.Handle.ToInt32, EM_GETLINECOUNT, 0, 0)
+                intLineCount = SendMessageINT(.Handle, EM_GETLINECOUNT, 0, 0)
             End With
             With CSLookup.txtNotes
                 .Top = iHeight
@@ -418,9 +418,9 @@ Public Module modCStage
             ' window is created; reading Handle creates the window before the data is bound.
             Dim hGrid As IntPtr = CSLookup.tblCSLookup.Handle
             CSLookup.tblCSLookup.DataSource = LookupList.Table
-            cellStyle = CSLookup.tblCSLookup.Item(0, 0)
+            firstCell = CSLookup.tblCSLookup.Item(0, 0)
             With CSLookup.tblCSLookup
-                .CurrentCell = cellStyle
+                .CurrentCell = firstCell
                 .AutoResizeColumn(0, DataGridViewAutoSizeColumnMode.DisplayedCellsExceptHeader)
                 .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
                 .Top = iHeight
@@ -468,7 +468,7 @@ Public Module modCStage
             With CSLookup.lblText
                 .Text = strText
                 .Width = 750
-                intLineCount = SendMessageINT(.Handle.ToInt32, EM_GETLINECOUNT, 0, 0)
+                intLineCount = SendMessageINT(.Handle, EM_GETLINECOUNT, 0, 0)
             End With
             With CSLookup.txtFootNotes
                 .Top = iHeight
@@ -527,7 +527,7 @@ Public Module modCStage
         End Select
         iReturn = CStage_VB_get_display_code(iField, strCode, varDesc.Value, 150)
         If iReturn = AOK Then
-            GetCSDescription = varDesc.Value.ToString
+            GetCSDescription = varDesc.Value
         Else
             GetCSDescription = ""
         End If
@@ -552,7 +552,6 @@ Public Module modCStage
         Dim intColCount As Short
         Dim iCodCnt As Integer
         Dim iFldCnt As Integer
-        Dim iCurrCol As Integer
         Dim iDescIndex As Short
         Dim iRowCnt As Integer
         Dim iSchemaNum As Integer
@@ -570,13 +569,12 @@ Public Module modCStage
         strHeader = Space(40)
 
         iSchemaNum = GetSchemaNumber(strSite, strHistType)
-        iCurrCol = iCSTable
         ' Rows are fetched by 1-based number. Adding 1 here and looping to intRowCount - 1 below
         ' reads rows 1 through n. With zero rows the table gets its columns but no rows.
-        intRowCount = CStage_VB_get_number_of_rows(iSchemaNum, iCurrCol) + 1
+        intRowCount = CStage_VB_get_number_of_rows(iSchemaNum, iCSTable) + 1
         varTitle = getSchemaName(strSite, strHistType)
 
-        intStatus = CStage_VB_get_table_pattern(iSchemaNum, iCurrCol, strTmp, 20)
+        intStatus = CStage_VB_get_table_pattern(iSchemaNum, iCSTable, strTmp, 20)
         Dim arrPattern As Object = Split(TrimNulls(strTmp), "-")
         ' The pattern must be three dash-separated whole numbers. Their sum is the column count,
         ' and the first plus one is the 1-based description column, so "1-1-2" gives 4 columns
@@ -596,10 +594,10 @@ Public Module modCStage
         ' programmatically define the data table columns
         For iCodCnt = 1 To intColCount
             If iCodCnt = iDescIndex Then
-                intStatus = CStage_VB_get_descrip_col_header(iSchemaNum, iCurrCol, strHeader, 40)
+                intStatus = CStage_VB_get_descrip_col_header(iSchemaNum, iCSTable, strHeader, 40)
                 dcColumn = New DataColumn(Trim(TrimNulls(strHeader)))
             Else
-                intStatus = CStage_VB_get_code_col_header(iSchemaNum, iCurrCol, iCodCnt, strHeader, 40) 'get code header
+                intStatus = CStage_VB_get_code_col_header(iSchemaNum, iCSTable, iCodCnt, strHeader, 40) 'get code header
                 If intStatus = AOK Then
                     dcColumn = New DataColumn(Trim(TrimNulls(strHeader)))
                 Else
@@ -622,12 +620,12 @@ Public Module modCStage
                 If iCodCnt <> iDescIndex Then
                     strValue = Space(20)
                     If iCodCnt < iDescIndex Then
-                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt, strValue, 20)
+                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCSTable, iRowCnt, iCodCnt, strValue, 20)
                     Else
                         ' After the description, the cell number is one less than the column
                         ' position. With the description in column 2, columns 1, 3 and 4 read code
                         ' cells 1, 2 and 3.
-                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCurrCol, iRowCnt, iCodCnt - 1, strValue, 20)
+                        intStatus = CStage_VB_get_code_string(iSchemaNum, iCSTable, iRowCnt, iCodCnt - 1, strValue, 20)
                     End If
                     If intStatus = AOK Then
                         strValue = Trim(TrimNulls(strValue))
@@ -639,7 +637,7 @@ Public Module modCStage
                     End If
                 Else
                     strDesc = Space(5000)
-                    intStatus = CStage_VB_get_description_string(iSchemaNum, iCurrCol, iRowCnt, strDesc, 5000)
+                    intStatus = CStage_VB_get_description_string(iSchemaNum, iCSTable, iRowCnt, strDesc, 5000)
                     If intStatus = AOK Then
                         strDesc = Trim(TrimNulls(strDesc))
                         strDesc = Replace(strDesc, Chr(10), Chr(13) + Chr(10))
@@ -665,20 +663,18 @@ Public Module modCStage
     ''' </summary>
     Public Function GetNotesCount(ByVal strSite As String, ByVal strHistType As String, ByVal iCSTable As Short) As Integer
         Dim iSchemaNum As Integer
-        Dim CSTable As Integer
         Dim iNoteCount As Integer
 
         iSchemaNum = GetSchemaNumber(strSite, strHistType)
         If g_InvalidSchema Then Exit Function
-        CSTable = iCSTable
-        iNoteCount = CStage_VB_get_number_of_notes(iSchemaNum, CSTable)
+        iNoteCount = CStage_VB_get_number_of_notes(iSchemaNum, iCSTable)
         Return iNoteCount
     End Function
 
     Public Function GetSchemaNumber(ByVal strSite As String, ByVal strHistology As String) As Integer
         Dim ret As Integer
         Dim intOtherSite As Integer
-        Dim blsBitWise As Integer
+        Dim iStatus As Integer
         Dim strDiscriminator As String
         strDiscriminator = Space(20)
         ' The discriminator goes in as 20 spaces on the first lookup.
@@ -687,7 +683,7 @@ Public Module modCStage
         If ret < 0 Then
             g_InvalidSchema = True
             MsgBox("Invaild Site and Histology combination.", MsgBoxStyle.Exclamation, "Error with Site or Histology")
-            GetSchemaNumber = -(ret = 0)
+            GetSchemaNumber = 0
             Exit Function
         End If
         ' Any return above the schema count is read as such a pointer rather than a schema number,
@@ -700,7 +696,7 @@ Public Module modCStage
             intOtherSite = ret / 65536
             ' Row 2, code cell 1 of the pointed-to table supplies the discriminator, which is
             ' passed back in to resolve the schema.
-            blsBitWise = CStage_VB_get_code_string(intOtherSite, ret Mod 65536, 2, 1, strDiscriminator, 20)
+            iStatus = CStage_VB_get_code_string(intOtherSite, ret Mod 65536, 2, 1, strDiscriminator, 20)
             ret = CStage_VB_get_schema_number(strSite, strHistology, strDiscriminator)
         End If
         GetSchemaNumber = ret
@@ -711,7 +707,6 @@ Public Module modCStage
     ''' swallowed, and the function then returns Nothing.
     ''' </summary>
     Public Function GetNotes(ByVal strSite As String, ByVal strHistType As String, ByVal iCSTable As Short) As DataView
-        Dim Results As DataView
         Dim Notes As DataView
         Dim T As System.Data.DataTable
         Dim C As System.Data.DataColumn
@@ -719,16 +714,13 @@ Public Module modCStage
         Dim iNote As Short
         Dim iSchema As Integer
         Dim strNote As String
-        Dim iTable As Short
         Dim iNotesCnt As Integer
 
         Try
             iSchema = GetSchemaNumber(strSite, strHistType)
-            strNote = Space(5000)
-            iTable = iCSTable
             ' GetNotesCount resolves the schema a second time and returns 0 when it is flagged
             ' invalid, which gives an empty table.
-            iNotesCnt = GetNotesCount(strSite, strHistType, iTable)
+            iNotesCnt = GetNotesCount(strSite, strHistType, iCSTable)
             T = New DataTable
             C = New DataColumn("Note")
             T.Columns.Add(C)
@@ -736,7 +728,7 @@ Public Module modCStage
                 strNote = Space(5000)
                 ' The buffer and the length passed are both 5000. Text with no null in it keeps
                 ' its space padding after TrimNulls.
-                CStage_VB_get_table_note(iSchema, iTable, iNote, strNote, Len(strNote))
+                CStage_VB_get_table_note(iSchema, iCSTable, iNote, strNote, Len(strNote))
                 strNote = TrimNulls(strNote)
                 strNote = Replace(strNote, Chr(10), Chr(13) + Chr(10))
                 R = T.NewRow
@@ -745,14 +737,11 @@ Public Module modCStage
             Next
 
             Notes = New System.Data.DataView(T)
-            Results = Notes
         Catch ex As Exception
 
-        Finally
-            Results = Notes
         End Try
 
-        Return Results
+        Return Notes
     End Function
     ''' <summary>
     ''' Same shape as GetNotes with a "Footnote" column, but with no Try, so any exception reaches
@@ -766,19 +755,16 @@ Public Module modCStage
         Dim iSchema As Integer
         Dim strNote As String
         Dim Notes As DataView
-        Dim iTable As Short
         Dim iNotesCnt As Integer
 
         iSchema = GetSchemaNumber(strSite, strHistType)
-        strNote = Space(5000)
-        iTable = iCSTable
-        iNotesCnt = CStage_VB_get_number_of_footnotes(iSchema, iTable)
+        iNotesCnt = CStage_VB_get_number_of_footnotes(iSchema, iCSTable)
         T = New DataTable
         C = New DataColumn("Footnote")
         T.Columns.Add(C)
         For iNote = 1 To iNotesCnt
             strNote = Space(5000)
-            CStage_VB_get_table_footnote(iSchema, iTable, iNote, strNote, Len(strNote))
+            CStage_VB_get_table_footnote(iSchema, iCSTable, iNote, strNote, Len(strNote))
             strNote = TrimNulls(strNote)
             strNote = Replace(strNote, Chr(10), Chr(13) + Chr(10))
             R = T.NewRow
@@ -809,7 +795,7 @@ Public Module modCStage
         Dim iSchemaNum As Short
 
         schemaName = Space(50)
-        iSchemaNum = CType(GetSchemaNumber(strSite, strHistType), Short)
+        iSchemaNum = GetSchemaNumber(strSite, strHistType)
         g_InvalidSchema = False
         If iSchemaNum < 0 Then
             MsgBox("Invaild Site and Histology combination.", MsgBoxStyle.Exclamation, "Error with Site or Histology")
@@ -861,11 +847,9 @@ Public Module modCStage
     End Function
 
     Public Function GetMessage() As String
-        Dim Mesg = ""
         ' messages is not passed through TrimNulls, so once the card holds the array the result is
         ' all 3000 characters, nulls included.
-        Mesg = New String(g_card.messages)
-        Return Mesg
+        Return New String(g_card.messages)
     End Function
 
     Public Function GetError() As Long
